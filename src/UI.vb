@@ -56,4 +56,44 @@ Public Class UI
         ' Show the password if the option is checked
         chkBoxShowPass.Checked = My.Settings.ShowPass
     End Sub
+
+    Private Sub UI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Call loadCreds()
+        Call refreshConnection(False)
+    End Sub
+
+    Private Sub refreshConnection(showMessage As Boolean)
+        ' Lists every connection by name and selects the first; Connect works only when one is listed.
+        Dim ns As New NETCONLib.NetSharingManager
+        txtcBoxConnection.Items.Clear()
+        For Each conn As NETCONLib.INetConnection In ns.EnumEveryConnection
+            txtcBoxConnection.Items.Add(ns.NetConnectionProps(conn).Name)
+        Next
+        If txtcBoxConnection.Items.Count > 0 Then
+            txtcBoxConnection.SelectedIndex = 0
+            btnConnect.Tag = "connect"
+        Else
+            btnConnect.Tag = ""
+        End If
+        If showMessage Then
+            lblMessage.Text = txtcBoxConnection.Items.Count & " connections found"
+        End If
+    End Sub
+
+    Private Sub ReplaceAll()
+        ' The R.U.T. ID is sent without its dots, hyphen and spaces.
+        txtUser.Text = txtUser.Text.Replace(".", "").Replace("-", "").Replace(" ", "")
+    End Sub
+
+    Private Sub connect(user As String, pass As String)
+        ' Logs in at the portal and shows its answer; a refusal or an unreachable portal shows the error.
+        Dim fields As New System.Collections.Specialized.NameValueCollection
+        fields.Add("user", user)
+        fields.Add("password", pass)
+        Try
+            lblMessage.Text = System.Text.Encoding.UTF8.GetString(WC.UploadValues(URL + "/login", fields))
+        Catch ex As WebException
+            lblMessage.Text = ex.Message
+        End Try
+    End Sub
 End Class
