@@ -34,17 +34,26 @@ Public Class UI
         Dim LL As LinkLabel = CType(sender, LinkLabel)
         ' The label's own text is the address opened, so editing that text changes the link
         ' target.
-        Process.Start(LL.Text)
+        openPage(LL.Text)
     End Sub
 
     Private Sub lblPassMessage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblPassMessage.LinkClicked
         Dim LL As LinkLabel = CType(sender, LinkLabel)
-        Process.Start(URL + "/change")
+        openPage(URL + "/change")
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         Dim LL As LinkLabel = CType(sender, LinkLabel)
-        Process.Start(URL + "/change")
+        openPage(URL + "/change")
+    End Sub
+
+    Private Sub openPage(page As String)
+        ' Mono on Linux no longer hands an address to the desktop's opener, so xdg-open is named there.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", page)
+        Else
+            Process.Start(page)
+        End If
     End Sub
 
     Private Sub saveCreds()
