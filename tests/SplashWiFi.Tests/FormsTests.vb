@@ -1,7 +1,7 @@
 Public Class FormsTests
     <Fact>
     Sub StartShowsTheConnectionManagerBesideTheMainForm()
-        NewMainForm().Dispose()
+        NewMachine()
         Dim app As Object = Global.SplashWiFi.My.MyProject.Application
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         app.GetType().GetMethod("OnStartup", flags).Invoke(app, {New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({}))})

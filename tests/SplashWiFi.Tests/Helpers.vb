@@ -4,12 +4,16 @@ Module Helpers
     ' The program is started from its output folder with the CMD.exe stand-in on the PATH.
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
 
-    ' A new frmMain on a new machine: the hosted network never set and the settings at their defaults.
-    Function NewMainForm() As Global.SplashWiFi.frmMain
+    ' A new machine: the hosted network never set and the settings at their defaults.
+    Sub NewMachine()
         Environment.CurrentDirectory = Folder
         Environment.SetEnvironmentVariable("PATH", Folder & ":" & Environment.GetEnvironmentVariable("PATH"))
         File.Delete(Path.Combine(Folder, "hostednetwork.txt"))
         Global.SplashWiFi.My.MySettings.Default.Reset()
+    End Sub
+
+    Function NewMainForm() As Global.SplashWiFi.frmMain
+        NewMachine()
         Dim form As New Global.SplashWiFi.frmMain()
         form.Show()
         Return form
