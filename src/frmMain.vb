@@ -133,6 +133,9 @@ Public Class frmMain
                 result = sReader.ReadToEnd()
             End Using
 
+            ' CMD closes its output as it ends: it is given a moment to finish, so that Kill does not
+            ' fail on a process that has just exited and leave the output unstripped.
+            objProcess.WaitForExit(1000)
             If Not objProcess.HasExited Then
                 objProcess.Kill()
             End If
