@@ -42,9 +42,8 @@ Public Class frmMain
                 ' Settings are stored as "ssid,key,source". GetNetworks splits on commas, so a
                 ' comma inside a value shifts the fields.
                 Dim str As String = ssid & "," & key & "," & sourceNet
-                ' Saving is skipped whenever the stored string already contains this text, not
-                ' only when the two are equal.
-                If Not My.Settings.Account.Contains(str) Then
+                ' Saving is skipped when the stored string is already this text.
+                If My.Settings.Account <> str Then
                     My.Settings.Account = str
                     My.Settings.Save()
                 End If
@@ -74,7 +73,9 @@ Public Class frmMain
 
     End Sub
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing always only hides the window. Only Exit ends the program.
+        ' Closing by the user only hides the window, and Exit ends the program. Logging off or
+        ' shutting down Windows lets it close.
+        If e.CloseReason <> CloseReason.UserClosing Then Return
         e.Cancel = True
         NotifyIcon.BalloonTipTitle = Me.Text
         NotifyIcon.BalloonTipText = "Splash WiFi started in background"
@@ -139,6 +140,7 @@ Public Class frmMain
             If Not objProcess.HasExited Then
                 objProcess.Kill()
             End If
+            objProcess.Dispose()
 
             ' CMD echoes the final "exit" after a prompt built from the startup path, and this
             ' text is removed from the output.

@@ -54,6 +54,18 @@ Public Class HotspotTests
     End Sub
 
     <Fact>
+    Sub ClosingHidesTheWindowButLetsWindowsEndTheSession()
+        Dim form = NewMainForm()
+        Dim byUser As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Raise(form, "OnFormClosing", byUser)
+        Assert.True(byUser.Cancel)
+        Assert.False(form.Visible)
+        Dim shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+        Raise(form, "OnFormClosing", shutdown)
+        Assert.False(shutdown.Cancel)
+    End Sub
+
+    <Fact>
     Sub DeleteDisallowsTheHostedNetwork()
         Dim form = SavedMainForm()
         Click(form.lblSetDisallow)
