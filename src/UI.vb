@@ -38,12 +38,10 @@ Public Class UI
     End Sub
 
     Private Sub lblPassMessage_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblPassMessage.LinkClicked
-        Dim LL As LinkLabel = CType(sender, LinkLabel)
         openPage(URL + "/change")
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        Dim LL As LinkLabel = CType(sender, LinkLabel)
         openPage(URL + "/change")
     End Sub
 

@@ -11,10 +11,9 @@ Public Class frmMain
         Dim ssid As String = txtSsid.Text.Trim
         Dim key As String = txtKey.Text.Trim
         Dim sourceNet As String = cboNetworkList.Text
-        Dim output As String = String.Empty
         Dim out1 As String = String.Empty
         Dim SshareConfig As NETCONLib.INetSharingConfiguration
-        Select Case lbl.Name.ToString
+        Select Case lbl.Name
 
             Case "lblSetAllow"
                 ' Double quotes are stripped so the SSID and key cannot end the quoted netsh
